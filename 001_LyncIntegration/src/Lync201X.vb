@@ -303,6 +303,18 @@ Public Class Lync201X
         Forwarding = 8
         Transfering = 9
     End Enum
+
+    ''' <summary>
+    ''' The own availability each entry of the State menu publishes through LyncSetState.
+    ''' </summary>
+    Public Enum UserState As Integer
+        conAvailable = ContactAvailability.Free
+        conBusy = ContactAvailability.Busy
+        conDND = ContactAvailability.DoNotDisturb
+        conBRB = ContactAvailability.TemporarilyAway
+        conOOF = ContactAvailability.Away
+        conAppearAway = ContactAvailability.Away
+    End Enum
 #Region "ModalityStateChanged"
 
     ''' <summary>
@@ -829,7 +841,7 @@ Public Class Lync201X
         End If
     End Sub
 
-    Public Sub MakeCall(ByVal Destination As String, ByVal ToVoicemail As Boolean)
+    Public Sub MakeCall(ByVal Destination As String, Optional ByVal ToVoicemail As Boolean = False)
         Try
             Dim EP As ContactEndpoint
             Dim Contact As Contact
@@ -1300,7 +1312,7 @@ End Sub
         Get
             Dim _Image As Bitmap
             Try
-                _Image = New Bitmap(Lync.Self.Contact.GetContactInformation(ContactInformationType.Photo))
+                _Image = New Bitmap(CType(Lync.Self.Contact.GetContactInformation(ContactInformationType.Photo), Stream))
                 Return _Image
             Catch ex As Exception
                 Return Nothing

@@ -93,6 +93,7 @@ Public Class frmTVOELYNC
         bRun = True
         While bRun
             Threading.Thread.Sleep(2000)
+            UpdateContactStatus()
         End While
         Return
     End Sub
@@ -593,7 +594,7 @@ Public Class frmTVOELYNC
             tsbMakeCall.Enabled = 1 And LyncInterface1.State = 3 And txtSearch.Text.Length > 2 And IsNumeric(txtSearch.Text)
             lblHelpMakeCall.Visible = tsbMakeCall.Enabled
             tsbMakeCallVoiceMail.Enabled = 0
-            tsbTransfer.Enabled = LyncInterface1.CurrentModality = Lync201X.Modalities.mOnline Or LyncInterface1.CurrentModality = Lync201X.Modalities.mOnHold
+            tsbTransfer.Enabled = LyncInterface1.CurrentModality = Lync201X.Modalities.Connected Or LyncInterface1.CurrentModality = Lync201X.Modalities.OnHold
             lblHelpTransfer.Visible = tsbTransfer.Enabled
             tsbTransferToVoicemail.Enabled = 0
         ElseIf Count > 1 Then
@@ -616,11 +617,11 @@ Public Class frmTVOELYNC
                     tsbMakeCall.Enabled = 1 And LyncInterface1.State = 3
                     lblHelpMakeCall.Visible = tsbMakeCall.Enabled
                     tsbMakeCallVoiceMail.Enabled = 1 And LyncInterface1.State = 3
-                    tsbTransfer.Enabled = LyncInterface1.CurrentModality = Lync201X.Modalities.mOnline Or LyncInterface1.CurrentModality = Lync201X.Modalities.mOnHold
+                    tsbTransfer.Enabled = LyncInterface1.CurrentModality = Lync201X.Modalities.Connected Or LyncInterface1.CurrentModality = Lync201X.Modalities.OnHold
                     lblHelpTransfer.Visible = tsbTransfer.Enabled
                     ' Transfer to voicemail needs an active or held call and exactly one call in
                     ' the list.
-                    tsbTransferToVoicemail.Enabled = (LyncInterface1.CurrentModality = Lync201X.Modalities.mOnline Or LyncInterface1.CurrentModality = Lync201X.Modalities.mOnHold) And LyncInterface1.Calls.Count = 1
+                    tsbTransferToVoicemail.Enabled = (LyncInterface1.CurrentModality = Lync201X.Modalities.Connected Or LyncInterface1.CurrentModality = Lync201X.Modalities.OnHold) And LyncInterface1.Calls.Count = 1
 
                     ' Try to update Department dialog
                     Dim curdep As String = CtlDirectory1.SelectedItem.Department
