@@ -1081,7 +1081,7 @@ Public Class Lync201X
                     LogMessage("TransferCall - Conversation CallID: " & MyCall.CallID & " State: " & MyCall.Conversation.State, 10)
                     If MyCall.Conversation Is myActiveConversation Then
                         LogMessage("TransferCall - Transfer CallID: " & MyCall.CallID, 10)
-                        MyCall.Transfer(Destination, False)
+                        MyCall.Transfer(Destination, Voicemail)
                         LogMessage("TransferCall - Transfer - Finish", 10)
                         Exit Sub
                     End If

@@ -97,11 +97,12 @@ Public Class Registry
 
     ''' <summary>
     ''' Every failure is swallowed, including a Nothing or read-only key. With the default String
-    ''' kind, an Integer such as 120 is stored as the text "120".
+    ''' kind, an Integer such as 120 is stored as the text "120"; the text is passed, as Mono's
+    ''' registry takes nothing else for that kind.
     ''' </summary>
     Private Sub SetUserValue(Name As String, Value As Object, Optional Valuekind As RegistryValueKind = RegistryValueKind.String)
         Try
-            _RegUserKey.SetValue(Name, Value, Valuekind)
+            _RegUserKey.SetValue(Name, If(Valuekind = RegistryValueKind.String, CStr(Value), Value), Valuekind)
         Catch ex As Exception
         End Try
     End Sub
@@ -331,7 +332,7 @@ Public Class Registry
         Set(ByVal value As Boolean)
             ' Writes "True" or "False" as String. A value stored as other text that cannot convert
             ' throws on the next read.
-            _RegUserKey.SetValue("PopUpOnNewCall", value, RegistryValueKind.String)
+            _RegUserKey.SetValue("PopUpOnNewCall", CStr(value), RegistryValueKind.String)
         End Set
     End Property
     Public Property ClearSearchTextOnNewCall As Boolean
@@ -339,7 +340,7 @@ Public Class Registry
             Return _RegUserKey.GetValue("ClearSearchTextOnNewCall", True)
         End Get
         Set(ByVal value As Boolean)
-            _RegUserKey.SetValue("ClearSearchTextOnNewCall", value, RegistryValueKind.String)
+            _RegUserKey.SetValue("ClearSearchTextOnNewCall", CStr(value), RegistryValueKind.String)
         End Set
     End Property
     Public Property DirectoryShowDefaultEntries As Boolean
@@ -347,7 +348,7 @@ Public Class Registry
             Return _RegUserKey.GetValue("DirectoryShowDefaultEntries", True)
         End Get
         Set(ByVal value As Boolean)
-            _RegUserKey.SetValue("DirectoryShowDefaultEntries", value, RegistryValueKind.String)
+            _RegUserKey.SetValue("DirectoryShowDefaultEntries", CStr(value), RegistryValueKind.String)
         End Set
     End Property
     Public Property DirectoryUseAutoCompleation As Boolean
@@ -355,7 +356,7 @@ Public Class Registry
             Return _RegUserKey.GetValue("DirectoryUseAutoCompleation", True)
         End Get
         Set(ByVal value As Boolean)
-            _RegUserKey.SetValue("DirectoryUseAutoCompleation", value, RegistryValueKind.String)
+            _RegUserKey.SetValue("DirectoryUseAutoCompleation", CStr(value), RegistryValueKind.String)
         End Set
     End Property
     Public Property PrefereMobile As Boolean
@@ -363,7 +364,7 @@ Public Class Registry
             Return _RegUserKey.GetValue("PrefereMobile", False)
         End Get
         Set(ByVal value As Boolean)
-            _RegUserKey.SetValue("PrefereMobile", value, RegistryValueKind.String)
+            _RegUserKey.SetValue("PrefereMobile", CStr(value), RegistryValueKind.String)
         End Set
     End Property
     Public Property SupportVoicemail As Boolean
@@ -371,7 +372,7 @@ Public Class Registry
             Return _RegUserKey.GetValue("SupportVoicemail", True)
         End Get
         Set(ByVal value As Boolean)
-            _RegUserKey.SetValue("SupportVoicemail", value, RegistryValueKind.String)
+            _RegUserKey.SetValue("SupportVoicemail", CStr(value), RegistryValueKind.String)
         End Set
     End Property
 
@@ -380,7 +381,7 @@ Public Class Registry
             Return _RegUserKey.GetValue("AlternativeTransferMethod", False)
         End Get
         Set(ByVal value As Boolean)
-            _RegUserKey.SetValue("AlternativeTransferMethod", value, RegistryValueKind.String)
+            _RegUserKey.SetValue("AlternativeTransferMethod", CStr(value), RegistryValueKind.String)
         End Set
     End Property
 

@@ -17,7 +17,7 @@ Public Class clsConfig
             Return _RegUserKey.GetValue("DirectoryShowDefaultEntries", True)
         End Get
         Set(ByVal Value As Boolean)
-            _RegUserKey.SetValue("DirectoryShowDefaultEntries", Value, RegistryValueKind.String)
+            _RegUserKey.SetValue("DirectoryShowDefaultEntries", CStr(Value), RegistryValueKind.String)
         End Set
     End Property
 

@@ -75,6 +75,10 @@ Public Class ctlDirectoryItemDetail
         CtlDirectoryItem1.Appointments.Items.Clear()
         CtlDirectoryItem1.CtlDirectoryCalendarItem1.Refresh()
         CtlDirectoyCalendarItemDetail1.ClearCalendarData()
+        CtlDirectoyCalendarItemDetail2.ClearCalendarData()
+        CtlDirectoyCalendarItemDetail3.ClearCalendarData()
+        CtlDirectoyCalendarItemDetail4.ClearCalendarData()
+        CtlDirectoyCalendarItemDetail5.ClearCalendarData()
         ' Every appointment is passed to all five day columns.
         For Each Appointment As ctlDirectoryCalendarItem.DirectoryAppointment In Item.Control.Appointments.Items
             CtlDirectoryItem1.AddAppointment(Appointment)
