@@ -105,10 +105,26 @@ Module TestHost
         Dim Form As Operator_Express___Lync.frmTVOELYNC = StartProgram()
         Dim Loaded As Boolean = False
         AddHandler Form.LyncInterface1.DirectoryLoadEnd, Sub() Loaded = True
-        Form.LyncInterface1.LyncSignIn()
+        Click(Form.tsbSignIn)
         WaitFor(Function() Loaded, "the directory")
         Return Form
     End Function
+
+    ''' <summary>
+    ''' A click on a toolbar button or menu entry, which must be enabled as for a user.
+    ''' </summary>
+    Sub Click(Item As ToolStripItem)
+        Xunit.Assert.True(Item.Enabled, Item.Text & " is disabled")
+        Item.PerformClick()
+    End Sub
+
+    ''' <summary>
+    ''' A key pressed in the main form, which sees keys before its controls.
+    ''' </summary>
+    Sub Press(Form As Operator_Express___Lync.frmTVOELYNC, Key As Keys)
+        Dim Handler As Reflection.MethodInfo = GetType(Operator_Express___Lync.frmTVOELYNC).GetMethod("frmTVOELYNC_KeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Handler.Invoke(Form, {Form, New KeyEventArgs(Key)})
+    End Sub
 
     ''' <summary>
     ''' Stops what the form started, so the test process can end.
