@@ -277,11 +277,7 @@ Namespace Microsoft.Lync.Model.Conversation
         End Sub
 
         Public Function BeginHold(Callback As AsyncCallback, State As Object) As IAsyncResult
-            Return _Worker.Begin(Function()
-                                     _Worker.Log("held " & Conversation.RemoteUri & " (" & Conversation.Id & ")")
-                                     SetState(ModalityState.OnHold)
-                                     Return Nothing
-                                 End Function, Callback, State)
+            Return Move("held", ModalityState.OnHold, Callback, State)
         End Function
 
         Public Sub EndHold(Result As IAsyncResult)
@@ -289,9 +285,13 @@ Namespace Microsoft.Lync.Model.Conversation
         End Sub
 
         Public Function BeginRetrieve(Callback As AsyncCallback, State As Object) As IAsyncResult
+            Return Move("retrieved", ModalityState.Connected, Callback, State)
+        End Function
+
+        Private Function Move(Action As String, NewState As ModalityState, Callback As AsyncCallback, State As Object) As IAsyncResult
             Return _Worker.Begin(Function()
-                                     _Worker.Log("retrieved " & Conversation.RemoteUri & " (" & Conversation.Id & ")")
-                                     SetState(ModalityState.Connected)
+                                     _Worker.Log(Action & " " & Conversation.RemoteUri & " (" & Conversation.Id & ")")
+                                     SetState(NewState)
                                      Return Nothing
                                  End Function, Callback, State)
         End Function
