@@ -89,6 +89,25 @@ Public Class DirectoryTests
     End Sub
 
     <Fact>
+    Public Sub TheHeaderMovesTheFirstHourAndItsSplitterSizesEveryNameColumn()
+        Dim Control As SelveTo.ctlDirectory = Directory(Entry("Anna Berg"), Entry("Bo Hansen"))
+        Dim Host As New Form With {.Width = 1000}
+        Host.Controls.Add(Control)
+        Control.Dock = DockStyle.Fill
+        Host.Show()
+        Try
+            Dim Hour As Integer = Math.Min(23, Now.Hour + 1)
+            Control.CtlDirectoryHeader1.cmdHourLater.PerformClick()
+            Assert.All(Control.Items.Cast(Of SelveTo.ctlDirectoryItem), Sub(I) Assert.Equal(Hour, I.HourOffset))
+            Control.CtlDirectoryHeader1.Splitter1.SplitPosition = 250
+            Assert.Equal(250, Key.GetValue("NameFieldSize"))
+            Assert.All(Control.Items.Cast(Of SelveTo.ctlDirectoryItem), Sub(I) Assert.Equal(243, I.PanelInfo.Width))
+        Finally
+            Host.Hide()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub AnUpdateCycleKeepsUpdatesAndDropsAppointments()
         Dim Appointments As New SelveTo.ctlDirectoryCalendarItem.DirectoryApointments
         Dim Finalized As Integer = 0
