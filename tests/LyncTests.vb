@@ -28,6 +28,16 @@ Public Class LyncTests
         Return Item
     End Function
 
+    ''' <summary>
+    ''' Bo's call answered and held, then Anna's answered.
+    ''' </summary>
+    Private Sub HeldAndConnected(Form As frmTVOELYNC)
+        Answered(Form, Bo)
+        Form.LyncInterface1.HoldCall()
+        WaitFor(Function() Form.LyncInterface1.Calls.Single().State = Modalities.OnHold, "the hold")
+        Answered(Form, Anna)
+    End Sub
+
     <Fact>
     Public Sub SignInLoadsTheDirectoryAndSignOutClearsIt()
         Dim Form As frmTVOELYNC = StartProgram()
@@ -142,19 +152,13 @@ Public Class LyncTests
     Public Sub TwoCallsAreJoinedOrByTheAlternativeMethodTheHeldOneIsTransferred()
         Dim Form As frmTVOELYNC = SignedIn()
         Try
-            Answered(Form, Bo)
-            Form.LyncInterface1.HoldCall()
-            WaitFor(Function() Form.LyncInterface1.Calls.Single().State = Modalities.OnHold, "the hold")
-            Answered(Form, Anna)
+            HeldAndConnected(Form)
             Form.LyncInterface1.TransferCall("")
             WaitFor(Function() Form.LyncInterface1.Calls.Count = 0, "the join")
             Assert.Contains("joined " & Bo & " with " & Anna, StandInLog(Folder))
 
             Call New WELVERIORegistry.Registry().RegUserKey.SetValue("AlternativeTransferMethod", "True")
-            Answered(Form, Bo)
-            Form.LyncInterface1.HoldCall()
-            WaitFor(Function() Form.LyncInterface1.Calls.Single().State = Modalities.OnHold, "the hold")
-            Answered(Form, Anna)
+            HeldAndConnected(Form)
             Form.LyncInterface1.TransferCall("sip:eva@example.dk")
             WaitFor(Function() Form.LyncInterface1.Calls.Count = 0, "the alternative transfer")
             Dim Log As String = StandInLog(Folder)
