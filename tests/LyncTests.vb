@@ -123,6 +123,7 @@ Public Class LyncTests
             For Each Action As String In {"answered ", "held ", "retrieved ", "ended call with "}
                 Assert.Contains(Action & Bo, Log)
             Next
+            Assert.DoesNotContain("failed:", Log)
         Finally
             Leave(Form)
         End Try
@@ -164,6 +165,13 @@ Public Class LyncTests
             Dim Log As String = StandInLog(Folder)
             Assert.Contains("transferred " & Bo & " to sip:eva@example.dk", Log)
             Assert.True(Log.LastIndexOf("ended call with " & Anna) < Log.LastIndexOf("transferred " & Bo))
+
+            ' With no call on hold, the alternative method leaves both calls up.
+            Answered(Form, Bo)
+            Answered(Form, Anna)
+            Form.LyncInterface1.TransferCall("sip:eva@example.dk")
+            Pump()
+            Assert.Equal(2, Form.LyncInterface1.Calls.Count)
         Finally
             Leave(Form)
         End Try

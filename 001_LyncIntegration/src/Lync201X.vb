@@ -150,18 +150,30 @@ Public Class Lync201X
 
         End Try
     End Sub
+    ''' <summary>
+    ''' Each Begin call passes its own modality as the state, so the operation is ended on the
+    ''' modality that started it, which for an incoming call is not myActiveAVModality.
+    ''' </summary>
     Private Sub myActiveAVModalityBeginConnect(ByVal result As System.IAsyncResult)
         Try
-            myActiveAVModality.EndConnect(result)
+            CType(result.AsyncState, Modality).EndConnect(result)
         Catch ex As Exception
-
+            LogMessage("myActiveAVModalityBeginConnect - *** ERROR *** Exception " & ex.Message, 1)
         End Try
     End Sub
     Private Sub myActiveAVModalityBeginHold(ByVal Result As System.IAsyncResult)
-        myActiveAVModality.EndHold(Result)
+        Try
+            CType(Result.AsyncState, Modality).EndHold(Result)
+        Catch ex As Exception
+            LogMessage("myActiveAVModalityBeginHold - *** ERROR *** Exception " & ex.Message, 1)
+        End Try
     End Sub
     Private Sub myActiveAVModalityBeginRetrieve(ByVal Result As System.IAsyncResult)
-        myActiveAVModality.EndRetrieve(Result)
+        Try
+            CType(Result.AsyncState, Modality).EndRetrieve(Result)
+        Catch ex As Exception
+            LogMessage("myActiveAVModalityBeginRetrieve - *** ERROR *** Exception " & ex.Message, 1)
+        End Try
     End Sub
     Private Sub LyncBeginPublishContactInformation(ByVal Result As System.IAsyncResult)
         Lync.Self.EndPublishContactInformation(Result)
@@ -368,12 +380,16 @@ Public Class Lync201X
     End Function
     ''' <summary>
     ''' Returns right after removing the match, so the Controls collection is never enumerated after
-    ''' it has changed. If the removed call was active, no conversation is active afterwards.
+    ''' it has changed. The removed item is disposed and its modality handler detached. If the
+    ''' removed call was active, no conversation is active afterwards.
     ''' </summary>
     Private Sub RemoveCall(ByVal Conversation As Conversation)
         For Each callitem As CallItem In Me.PanelCalls.Controls
             If callitem.Conversation Is Conversation Then
                 Me.PanelCalls.Controls.Remove(callitem)
+                Dim AudioVideoModality As Modality = Nothing
+                If Conversation.Modalities.TryGetValue(ModalityTypes.AudioVideo, AudioVideoModality) Then RemoveHandler AudioVideoModality.ModalityStateChanged, AddressOf ModalityStateChanged
+                callitem.Dispose()
                 ' Clearing this makes AnswerCall, HoldCall, HangUp and a single-call TransferCall
                 ' find no call until another item is selected or a new call arrives.
                 If Conversation Is myActiveConversation Then myActiveConversation = Nothing
@@ -861,7 +877,7 @@ Public Class Lync201X
                         myActiveConversation.AddParticipant(EP)
                         If myActiveConversation.Modalities.TryGetValue(ModalityTypes.AudioVideo, myActiveAVModality) Then
                             LogMessage("MakeCall - Begin Connect", 10)
-                            myActiveAVModality.BeginConnect(AddressOf myActiveAVModalityBeginConnect, Nothing)
+                            myActiveAVModality.BeginConnect(AddressOf myActiveAVModalityBeginConnect, myActiveAVModality)
                             LogMessage("MakeCall - Connect Began", 10)
                         Else
                             LogMessage("MakeCall - No valid modality", 4)
@@ -876,7 +892,7 @@ Public Class Lync201X
                         myActiveConversation.AddParticipant(Contact)
                         If myActiveConversation.Modalities.TryGetValue(ModalityTypes.AudioVideo, myActiveAVModality) Then
                             LogMessage("MakeCall - Begin Connect", 10)
-                            myActiveAVModality.BeginConnect(AddressOf myActiveAVModalityBeginConnect, Nothing)
+                            myActiveAVModality.BeginConnect(AddressOf myActiveAVModalityBeginConnect, myActiveAVModality)
                             LogMessage("MakeCall - Connect Began", 10)
                         Else
                             LogMessage("MakeCall - No valid modality", 4)
@@ -926,7 +942,7 @@ Public Class Lync201X
             If Conversation.Modalities.TryGetValue(ModalityTypes.AudioVideo, AudioVideoModality) Then
                 LogMessage("AnswerCallEventHandler - Got modailty " & AudioVideoModality.Endpoint.Uri, 10)
                 LogMessage("AnswerCallEventHandler - Begin Asnwer CallID:" & Conversation.Properties.Item(ConversationProperty.Id), 10)
-                AudioVideoModality.BeginConnect(AddressOf myActiveAVModalityBeginConnect, Nothing)
+                AudioVideoModality.BeginConnect(AddressOf myActiveAVModalityBeginConnect, AudioVideoModality)
             Else
                 LogMessage("AnswerCallEventHandler - Unable to get Modality", 10)
             End If
@@ -944,7 +960,7 @@ Public Class Lync201X
             If Conversation.Modalities.TryGetValue(ModalityTypes.AudioVideo, AudioVideoModality) Then
                 LogMessage("UnHoldCallEventHandler - Got modailty " & AudioVideoModality.Endpoint.Uri, 10)
                 LogMessage("UnHoldCallEventHandler - Begin Asnwer CallID:" & Conversation.Properties.Item(ConversationProperty.Id), 10)
-                AudioVideoModality.BeginRetrieve(AddressOf myActiveAVModalityBeginRetrieve, Nothing)
+                AudioVideoModality.BeginRetrieve(AddressOf myActiveAVModalityBeginRetrieve, AudioVideoModality)
             Else
                 LogMessage("UnHoldCallEventHandler - Unable to get Modality", 10)
             End If
@@ -980,7 +996,7 @@ Public Class Lync201X
             If Conversation.Modalities.TryGetValue(ModalityTypes.AudioVideo, AudioVideoModality) Then
                 LogMessage("HoldCallEventHandler - Got modailty " & AudioVideoModality.Endpoint.Uri, 10)
                 LogMessage("HoldCallEventHandler - Begin Hold CallID:" & Conversation.Properties.Item(ConversationProperty.Id), 10)
-                AudioVideoModality.BeginHold(AddressOf myActiveAVModalityBeginHold, Nothing)
+                AudioVideoModality.BeginHold(AddressOf myActiveAVModalityBeginHold, AudioVideoModality)
             Else
                 LogMessage("HoldCallEventHandler - Unable to get Modality", 10)
             End If
@@ -1059,8 +1075,8 @@ Public Class Lync201X
                 LogMessage("JoinCallEventHandler - BeginConsultativeTransfer", 10)
                 myTransferModality = Audio
                 ' Starts a consultative transfer on the other party's modality, with Connection as
-                ' the target. No callback is passed, so nothing ends this operation here.
-                Audio.BeginConsultativeTransfer(Connection, TransferOptions.None, Nothing, Nothing)
+                ' the target. LyncBeginConsultativeTransfer ends it on myTransferModality.
+                Audio.BeginConsultativeTransfer(Connection, TransferOptions.None, AddressOf LyncBeginConsultativeTransfer, Nothing)
             Else
                 LogMessage("JoinCallEventHandler - No Valid Modality", 10)
             End If
@@ -1103,9 +1119,10 @@ Public Class Lync201X
                         Exit For
                     End If
                 Next
-                ' The alternative method hangs up the connected call, waits 250 ms, and then
-                ' transfers the held call to the destination instead of joining the two.
-                If Reg.AlternativeTransferMethod Then
+                ' When both are found, the alternative method hangs up the connected call, waits
+                ' 250 ms, and then transfers the held call to the destination instead of joining
+                ' the two.
+                If Reg.AlternativeTransferMethod And Not ActiveCall Is Nothing And Not Holdcall Is Nothing Then
                     ActiveCall.HangUp()
                     Threading.Thread.Sleep(250)
                     Holdcall.Transfer(Destination, False)

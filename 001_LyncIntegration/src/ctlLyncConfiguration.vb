@@ -86,6 +86,7 @@ Public Class ctlLyncConfiguration
         Try
             _regKey = My.Computer.Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Office\15.0\Lync", False)
             If _regKey IsNot Nothing Then LyncVersion = 2
+            If _regKey IsNot Nothing Then _regKey.Close()
         Catch ex As Exception
 
         End Try
@@ -100,6 +101,7 @@ Public Class ctlLyncConfiguration
                 ' and the box is disabled.
                 LyncVersion = 1
                 _regKey = My.Computer.Registry.LocalMachine.OpenSubKey("SOFTWARE\Wow6432Node\Microsoft\Communicator", True)
+                If _regKey IsNot Nothing Then _regKey.Close()
             Catch ex As Exception
                 chkSuppress.Enabled = False
                 lblUISuppressedHelp.Visible = True
