@@ -50,4 +50,21 @@ Public Class RegistryTests
         Assert.True(Again.PrefereMobile)
     End Sub
 
+    <Fact>
+    Public Sub WithoutAKeySettingsReadTheirDefaultsAndWritesAreDropped()
+        Settings()
+        Dim Reg As New WELVERIORegistry.Registry
+        ' As the constructor leaves it when it obtains no key, as for a new user profile.
+        GetType(WELVERIORegistry.Registry).GetField("_RegUserKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(Reg, Nothing)
+        Assert.True(Reg.ShowConfigHelp)
+        Assert.False(Reg.UseCalendarLookUp)
+        Assert.Equal("", Reg.ExchangeServer)
+        Reg.ShowHelpCallStatus = False
+        Assert.True(Reg.ShowHelpCallStatus)
+        Dim Directory As New SelveTo.ctlDirectory
+        Directory.Initilize(Reg.RegKey, Reg.RegUserKey, Reg.IsReadOnly)
+        Directory.LoadDirectory(New List(Of SelveTo.ctlDirectory.DirectoryItem) From {New SelveTo.ctlDirectory.DirectoryItem With {.FullName = "Anna Berg"}}, 1000)
+        Assert.Equal(1, Directory.Search("anna"))
+    End Sub
+
 End Class

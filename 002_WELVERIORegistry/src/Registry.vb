@@ -56,11 +56,15 @@ Public Class Registry
                         ' When the writable open or the create throws, a read-only open is tried
                         ' instead. This can still return Nothing.
                         _RegUserKey = regVendorKey.OpenSubKey("OperatorExpress", False)
+                        _IsReadOnly = True
                     End Try
+                    regVendorKey.Close()
+                    regRoot.Close()
+                    baseKey.Close()
 
-                    ' The flag is True only when no key was obtained at all. A key opened through
-                    ' the read-only fallback leaves it False.
-                    _IsReadOnly = _RegUserKey Is Nothing
+                    ' The flag is True when no key was obtained at all, and when the key was opened
+                    ' through the read-only fallback.
+                    If _RegUserKey Is Nothing Then _IsReadOnly = True
                 Catch ex As Exception
                 End Try
                 '#### END Soldaria Setup Registry Key ####
@@ -227,53 +231,53 @@ Public Class Registry
     End Property
     Public Property ShowConfigHelp As Boolean
         Get
-            ' The Boolean properties call the key directly, so exceptions propagate to the caller
-            ' instead of falling back to the default. Values are written as the text "True" or
-            ' "False", which converts back to Boolean on read.
-            Return _RegUserKey.GetValue("ShowConfigHelp", True)
+            ' Like the other properties, these read their default and drop what is written when no
+            ' key was obtained. Values are written as the text "True" or "False", which converts
+            ' back to Boolean on read.
+            Return GetUserValue("ShowConfigHelp", True)
         End Get
         Set(ByVal value As Boolean)
-            _RegUserKey.SetValue("ShowConfigHelp", value)
+            SetUserValue("ShowConfigHelp", value)
         End Set
     End Property
     Public Property ShowHelpPanel As Boolean
         Get
-            Return _RegUserKey.GetValue("ShowHelpPanel", True)
+            Return GetUserValue("ShowHelpPanel", True)
         End Get
         Set(ByVal value As Boolean)
-            _RegUserKey.SetValue("ShowHelpPanel", value)
+            SetUserValue("ShowHelpPanel", value)
         End Set
     End Property
     Public Property UseCalendarLookUp As Boolean
         Get
-            Return _RegUserKey.GetValue("UseCalendarLookUp", False)
+            Return GetUserValue("UseCalendarLookUp", False)
         End Get
         Set(ByVal value As Boolean)
-            _RegUserKey.SetValue("UseCalendarLookUp", value)
+            SetUserValue("UseCalendarLookUp", value)
         End Set
     End Property
     Public Property UseLyncCredentials As Boolean
         Get
-            Return _RegUserKey.GetValue("UseLyncCredentials", False)
+            Return GetUserValue("UseLyncCredentials", False)
         End Get
         Set(ByVal value As Boolean)
-            _RegUserKey.SetValue("UseLyncCredentials", value)
+            SetUserValue("UseLyncCredentials", value)
         End Set
     End Property
     Public Property ExchangeServer As String
         Get
-            Return _RegUserKey.GetValue("ExchangeServer", "")
+            Return GetUserValue("ExchangeServer", "")
         End Get
         Set(ByVal value As String)
-            _RegUserKey.SetValue("ExchangeServer", value)
+            SetUserValue("ExchangeServer", value)
         End Set
     End Property
     Public Property ExchangeDomain As String
         Get
-            Return _RegUserKey.GetValue("ExchangeDomain", "")
+            Return GetUserValue("ExchangeDomain", "")
         End Get
         Set(ByVal value As String)
-            _RegUserKey.SetValue("ExchangeDomain", value)
+            SetUserValue("ExchangeDomain", value)
         End Set
     End Property
     Public Property ExchangeUser As String
@@ -294,10 +298,10 @@ Public Class Registry
     End Property
     Public Property UseImpersonation As Boolean
         Get
-            Return _RegUserKey.GetValue("UseImpersonation", False)
+            Return GetUserValue("UseImpersonation", False)
         End Get
         Set(ByVal value As Boolean)
-            _RegUserKey.SetValue("UseImpersonation", value)
+            SetUserValue("UseImpersonation", value)
         End Set
     End Property
     Public Property [LogLevel](Optional ByVal [default] As Integer = 0) As Integer
@@ -311,77 +315,77 @@ Public Class Registry
     End Property
     Public Property ShowPictureSelf As Boolean
         Get
-            Return _RegUserKey.GetValue("ShowPictureSelf", True)
+            Return GetUserValue("ShowPictureSelf", True)
         End Get
         Set(ByVal value As Boolean)
-            _RegUserKey.SetValue("ShowPictureSelf", value)
+            SetUserValue("ShowPictureSelf", value)
         End Set
     End Property
     Public Property ShowHelpCallStatus As Boolean
         Get
-            Return _RegUserKey.GetValue("ShowHelpCallStatus", True)
+            Return GetUserValue("ShowHelpCallStatus", True)
         End Get
         Set(ByVal value As Boolean)
-            _RegUserKey.SetValue("ShowHelpCallStatus", value)
+            SetUserValue("ShowHelpCallStatus", value)
         End Set
     End Property
     Public Property PopUpOnNewCall As Boolean
         Get
-            Return _RegUserKey.GetValue("PopUpOnNewCall", True)
+            Return GetUserValue("PopUpOnNewCall", True)
         End Get
         Set(ByVal value As Boolean)
             ' Writes "True" or "False" as String. A value stored as other text that cannot convert
             ' throws on the next read.
-            _RegUserKey.SetValue("PopUpOnNewCall", CStr(value), RegistryValueKind.String)
+            SetUserValue("PopUpOnNewCall", value)
         End Set
     End Property
     Public Property ClearSearchTextOnNewCall As Boolean
         Get
-            Return _RegUserKey.GetValue("ClearSearchTextOnNewCall", True)
+            Return GetUserValue("ClearSearchTextOnNewCall", True)
         End Get
         Set(ByVal value As Boolean)
-            _RegUserKey.SetValue("ClearSearchTextOnNewCall", CStr(value), RegistryValueKind.String)
+            SetUserValue("ClearSearchTextOnNewCall", value)
         End Set
     End Property
     Public Property DirectoryShowDefaultEntries As Boolean
         Get
-            Return _RegUserKey.GetValue("DirectoryShowDefaultEntries", True)
+            Return GetUserValue("DirectoryShowDefaultEntries", True)
         End Get
         Set(ByVal value As Boolean)
-            _RegUserKey.SetValue("DirectoryShowDefaultEntries", CStr(value), RegistryValueKind.String)
+            SetUserValue("DirectoryShowDefaultEntries", value)
         End Set
     End Property
     Public Property DirectoryUseAutoCompleation As Boolean
         Get
-            Return _RegUserKey.GetValue("DirectoryUseAutoCompleation", True)
+            Return GetUserValue("DirectoryUseAutoCompleation", True)
         End Get
         Set(ByVal value As Boolean)
-            _RegUserKey.SetValue("DirectoryUseAutoCompleation", CStr(value), RegistryValueKind.String)
+            SetUserValue("DirectoryUseAutoCompleation", value)
         End Set
     End Property
     Public Property PrefereMobile As Boolean
         Get
-            Return _RegUserKey.GetValue("PrefereMobile", False)
+            Return GetUserValue("PrefereMobile", False)
         End Get
         Set(ByVal value As Boolean)
-            _RegUserKey.SetValue("PrefereMobile", CStr(value), RegistryValueKind.String)
+            SetUserValue("PrefereMobile", value)
         End Set
     End Property
     Public Property SupportVoicemail As Boolean
         Get
-            Return _RegUserKey.GetValue("SupportVoicemail", True)
+            Return GetUserValue("SupportVoicemail", True)
         End Get
         Set(ByVal value As Boolean)
-            _RegUserKey.SetValue("SupportVoicemail", CStr(value), RegistryValueKind.String)
+            SetUserValue("SupportVoicemail", value)
         End Set
     End Property
 
     Public Property AlternativeTransferMethod As Boolean
         Get
-            Return _RegUserKey.GetValue("AlternativeTransferMethod", False)
+            Return GetUserValue("AlternativeTransferMethod", False)
         End Get
         Set(ByVal value As Boolean)
-            _RegUserKey.SetValue("AlternativeTransferMethod", CStr(value), RegistryValueKind.String)
+            SetUserValue("AlternativeTransferMethod", value)
         End Set
     End Property
 
@@ -395,7 +399,9 @@ Public Class Registry
             Try
                 ' The Office 15.0 Lync key is not created when absent. OpenSubKey then returns
                 ' Nothing, and the resulting exception is swallowed.
-                My.Computer.Registry.CurrentUser.OpenSubKey("SOFTWARE\Microsoft\Office\15.0\Lync", True).SetValue("UISuppressionMode", IIf(value, 1, 0), Microsoft.Win32.RegistryValueKind.DWord)
+                Using Key As Microsoft.Win32.RegistryKey = My.Computer.Registry.CurrentUser.OpenSubKey("SOFTWARE\Microsoft\Office\15.0\Lync", True)
+                    Key.SetValue("UISuppressionMode", IIf(value, 1, 0), Microsoft.Win32.RegistryValueKind.DWord)
+                End Using
             Catch ex As Exception
             End Try
 
@@ -403,8 +409,11 @@ Public Class Registry
                 ' The 32-bit view targets the WOW6432Node location on 64-bit Windows. Writing
                 ' under LocalMachine needs administrative rights, and the exception is swallowed
                 ' without them.
-                Dim Key As Microsoft.Win32.RegistryKey = Microsoft.Win32.RegistryKey.OpenBaseKey(Microsoft.Win32.RegistryHive.LocalMachine, Microsoft.Win32.RegistryView.Registry32)
-                Key.OpenSubKey("SOFTWARE\Microsoft\Communicator", True).SetValue("UISuppressionMode", IIf(value, 1, 0), Microsoft.Win32.RegistryValueKind.DWord)
+                Using Key As Microsoft.Win32.RegistryKey = Microsoft.Win32.RegistryKey.OpenBaseKey(Microsoft.Win32.RegistryHive.LocalMachine, Microsoft.Win32.RegistryView.Registry32)
+                    Using SubKey As Microsoft.Win32.RegistryKey = Key.OpenSubKey("SOFTWARE\Microsoft\Communicator", True)
+                        SubKey.SetValue("UISuppressionMode", IIf(value, 1, 0), Microsoft.Win32.RegistryValueKind.DWord)
+                    End Using
+                End Using
             Catch ex As Exception
             End Try
 

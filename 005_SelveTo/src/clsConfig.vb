@@ -1,8 +1,8 @@
 Imports Microsoft.Win32
 
 ''' <summary>
-''' Per-user settings kept as values under _RegUserKey. That key must be open before any property is
-''' used.
+''' Per-user settings kept as values under _RegUserKey. Without that key, as for a new user profile,
+''' every property reads its default and drops what is written.
 ''' </summary>
 Public Class clsConfig
 
@@ -14,10 +14,17 @@ Public Class clsConfig
         Get
             ' Stored as a string, "True" or "False", and read back through implicit conversion. An
             ' absent value reads as True.
-            Return _RegUserKey.GetValue("DirectoryShowDefaultEntries", True)
+            Try
+                Return _RegUserKey.GetValue("DirectoryShowDefaultEntries", True)
+            Catch ex As Exception
+                Return True
+            End Try
         End Get
         Set(ByVal Value As Boolean)
-            _RegUserKey.SetValue("DirectoryShowDefaultEntries", CStr(Value), RegistryValueKind.String)
+            Try
+                _RegUserKey.SetValue("DirectoryShowDefaultEntries", CStr(Value), RegistryValueKind.String)
+            Catch ex As Exception
+            End Try
         End Set
     End Property
 
@@ -46,28 +53,49 @@ Public Class clsConfig
         Get
             ' Absent values read as defaults: 3 here, 1 for the two search fields, 0 for
             ' NameFieldSize. All are stored as DWORD.
-            Return _RegUserKey.GetValue("PhoneticSearchLevel", 3)
+            Try
+                Return _RegUserKey.GetValue("PhoneticSearchLevel", 3)
+            Catch ex As Exception
+                Return 3
+            End Try
         End Get
         Set(ByVal Value As Integer)
-            _RegUserKey.SetValue("PhoneticSearchLevel", Value, RegistryValueKind.DWord)
+            Try
+                _RegUserKey.SetValue("PhoneticSearchLevel", Value, RegistryValueKind.DWord)
+            Catch ex As Exception
+            End Try
         End Set
     End Property
 
     Public Property SearchTitle() As Integer
         Get
-            Return _RegUserKey.GetValue("SearchTitle", 1)
+            Try
+                Return _RegUserKey.GetValue("SearchTitle", 1)
+            Catch ex As Exception
+                Return 1
+            End Try
         End Get
         Set(ByVal Value As Integer)
-            _RegUserKey.SetValue("SearchTitle", Value, RegistryValueKind.DWord)
+            Try
+                _RegUserKey.SetValue("SearchTitle", Value, RegistryValueKind.DWord)
+            Catch ex As Exception
+            End Try
         End Set
     End Property
 
     Public Property SearchDepartment() As Integer
         Get
-            Return _RegUserKey.GetValue("SearchDepartment", 1)
+            Try
+                Return _RegUserKey.GetValue("SearchDepartment", 1)
+            Catch ex As Exception
+                Return 1
+            End Try
         End Get
         Set(ByVal Value As Integer)
-            _RegUserKey.SetValue("SearchDepartment", Value, RegistryValueKind.DWord)
+            Try
+                _RegUserKey.SetValue("SearchDepartment", Value, RegistryValueKind.DWord)
+            Catch ex As Exception
+            End Try
         End Set
     End Property
 
@@ -90,10 +118,17 @@ Public Class clsConfig
 
     Public Property NameFieldSize() As Integer
         Get
-            Return _RegUserKey.GetValue("NameFieldSize", 0)
+            Try
+                Return _RegUserKey.GetValue("NameFieldSize", 0)
+            Catch ex As Exception
+                Return 0
+            End Try
         End Get
         Set(ByVal Value As Integer)
-            _RegUserKey.SetValue("NameFieldSize", Value, RegistryValueKind.DWord)
+            Try
+                _RegUserKey.SetValue("NameFieldSize", Value, RegistryValueKind.DWord)
+            Catch ex As Exception
+            End Try
         End Set
     End Property
 
