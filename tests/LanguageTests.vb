@@ -39,4 +39,23 @@ Public Class LanguageTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub ACultureWithoutALanguageOfItsOwnGetsTheDefaultLanguage()
+        Dim Folder As String = Path.Combine(Path.GetTempPath(), "lng-" & Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(Path.Combine(Folder, "Languages"))
+        File.WriteAllLines(Path.Combine(Folder, "Languages", "Languages.index"), {"da-DK=Dansk"})
+        Environment.CurrentDirectory = Folder
+        Dim Culture As CultureInfo = Thread.CurrentThread.CurrentCulture
+        Try
+            Dim Translation As New Language.MyGlobalization.LangSupport(Settings())
+            Thread.CurrentThread.CurrentCulture = New CultureInfo("da-DK")
+            Assert.Equal("Dansk", Translation.Language)
+            Thread.CurrentThread.CurrentCulture = New CultureInfo("en-JM")
+            Assert.Equal(Language.MyGlobalization.DefaultLanguage, Translation.Language)
+            Assert.Equal(Language.MyGlobalization.DefaultLanguage, Language.MyGlobalization.GetDefaultLanguage())
+        Finally
+            Thread.CurrentThread.CurrentCulture = Culture
+        End Try
+    End Sub
+
 End Class

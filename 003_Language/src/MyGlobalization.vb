@@ -77,7 +77,7 @@ Public Class MyGlobalization
                 Case "es-HN"
                     Return "Spanish"
                 Case "en-JM"
-                    Return "Spanish"
+                    Return MyGlobalization.DefaultLanguage
                 Case "es-MX"
                     Return "Spanish"
                 Case "es-NI"
@@ -250,10 +250,15 @@ Public Class MyGlobalization
         Public Property Language() As String
             Get
                 ' Maps the stored culture code, or the current culture name, to its display name
-                ' through the index.
+                ' through the index. A code the index does not list, or a missing index, gives the
+                ' default language.
                 Dim Collection As Collection = LanguageIndex()
-                Return CStr(Collection.Item(_RegUser.GetValue("Language", _
-                   Globalization.CultureInfo.CurrentCulture.Name)))
+                Try
+                    Return CStr(Collection.Item(_RegUser.GetValue("Language", _
+                       Globalization.CultureInfo.CurrentCulture.Name)))
+                Catch ex As Exception
+                    Return MyGlobalization.DefaultLanguage
+                End Try
             End Get
             Set(ByVal value As String)
                 ' The reversed index maps display names to codes; a name not listed stores "en-EN"
