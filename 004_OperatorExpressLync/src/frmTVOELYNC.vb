@@ -699,7 +699,7 @@ Public Class frmTVOELYNC
     End Sub
 
     Private Sub TransferCall2Voicemail()
-        LogMessage("TransferCall to Voicemail:" & CtlDirectory1.SelectedItem.URI, 10)
+        LogMessage("TransferCall to Voicemail:" & CtlDirectory1.SelectedItem?.URI, 10)
         If CtlDirectory1.SelectedItem IsNot Nothing Then
             LyncInterface1.TransferCall(CtlDirectory1.SelectedItem.URI, True)
         End If
