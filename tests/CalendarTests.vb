@@ -59,12 +59,17 @@ Public Class CalendarTests
             Dim AnnaItem As SelveTo.ctlDirectoryItem = Listed(Form, Anna)
             WaitFor(Function() Bars(AnnaItem) = 2 AndAlso Bars(Listed(Form, Bo)) = 1, "the bars")
             Assert.False(AnnaItem.CtlDirectoryCalendarItem1.Controls.Contains(AnnaItem.CtlDirectoryCalendarItem1.Label1))
+            Dim OldBar As PictureBox = AnnaItem.CtlDirectoryCalendarItem1.Controls.OfType(Of PictureBox).First()
+            AnnaItem.HourOffset = AnnaItem.HourOffset
+            Assert.True(OldBar.IsDisposed)
             Form.txtSearch.Text = "Anna"
             Dim Detail As SelveTo.ctlDirectoryItemDetail = Form.CtlDirectory1.DetailWindow
             Assert.Equal(1, Detail.CtlDirectoyCalendarItemDetail1.Panel1.Controls.Count)
             Assert.Equal(1, Detail.CtlDirectoyCalendarItemDetail2.Panel1.Controls.Count)
             Assert.Equal(0, Detail.CtlDirectoyCalendarItemDetail3.Panel1.Controls.Count)
+            Dim OldDay As Control = Detail.CtlDirectoyCalendarItemDetail2.Panel1.Controls(0)
             Form.txtSearch.Text = "Bo Hansen"
+            Assert.True(OldDay.IsDisposed)
             Assert.Equal(1, Detail.CtlDirectoyCalendarItemDetail1.Panel1.Controls.Count)
             Assert.Equal(0, Detail.CtlDirectoyCalendarItemDetail2.Panel1.Controls.Count)
         Finally

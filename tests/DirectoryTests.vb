@@ -78,6 +78,41 @@ Public Class DirectoryTests
     End Sub
 
     <Fact>
+    Public Sub AnErrorWhileSearchingIsShownInTheHelpMessage()
+        Dim Control As SelveTo.ctlDirectory = Directory()
+        Control.LoadDirectory({Entry("Anna Berg"), Entry("Anne Holm", "Manager")}.ToList(), 1)
+        Control.Search("manager")
+        Assert.True(Control.lblHelpMessage.Visible)
+    End Sub
+
+    ''' <summary>
+    ''' A click of Button on Target, twice for a double-click, as Windows Forms raises it.
+    ''' </summary>
+    Private Sub MouseClick(Target As Control, Button As MouseButtons, Optional Twice As Boolean = False)
+        Dim Handler As Reflection.MethodInfo = GetType(Control).GetMethod(If(Twice, "OnDoubleClick", "OnClick"), Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Handler.Invoke(Target, {New MouseEventArgs(Button, If(Twice, 2, 1), 0, 0, 0)})
+    End Sub
+
+    <Fact>
+    Public Sub ALeftClickOnAnyPartOfAnEntryRaisesItsEventOnce()
+        Dim Item As SelveTo.ctlDirectoryItem = Directory(Entry("Anna Berg")).Items.Cast(Of SelveTo.ctlDirectoryItem).Single()
+        Dim Clicks As Integer = 0, DoubleClicks As Integer = 0
+        AddHandler Item.ItemClick, Sub() Clicks += 1
+        AddHandler Item.ItemDoubleClick, Sub() DoubleClicks += 1
+        For Each Part As Control In {Item.pbStatus, Item.pbLyncStatus, Item.PanelInfo, Item.CtlDirectoryCalendarItem1, Item.lblTitleDepartment}
+            Clicks = 0
+            MouseClick(Part, MouseButtons.Left)
+            MouseClick(Part, MouseButtons.Right)
+            Assert.Equal(1, Clicks)
+        Next
+        For Each Part As Control In {Item.pbStatus, Item.lblTitleDepartment}
+            DoubleClicks = 0
+            MouseClick(Part, MouseButtons.Left, True)
+            Assert.Equal(1, DoubleClicks)
+        Next
+    End Sub
+
+    <Fact>
     Public Sub ASingleHitIsSelectedAndFillsTheDetail()
         Dim Control As SelveTo.ctlDirectory = Directory(Entry("Anna Berg", "Manager", "Sales"), Entry("Bo Hansen"))
         Control.Directory(0).Mobile = "+45 20 11 11 11"

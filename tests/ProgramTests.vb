@@ -31,6 +31,7 @@ Public Class ProgramTests
 
     <Fact>
     Public Sub MailToStartsTheMailHandlerWithSubjectAndBodyFilledIn()
+        Settings()
         Dim Folder As String = Path.Combine(Path.GetTempPath(), "mail-" & Guid.NewGuid.ToString("N"))
         Directory.CreateDirectory(Folder)
         Dim Handler As String = Path.Combine(Folder, "mail.sh")
@@ -105,6 +106,8 @@ Public Class ProgramTests
             Form.CtlDepartmentView1.ItemClickHandler(Colleagues.First(Function(C) C.Fullname = "Bo Hansen"))
             Assert.Equal("sip:bo@example.dk", Form.CtlDirectory1.SelectedItem.URI)
             Assert.Equal("sip:bo@example.dk", Form.CtlDirectory1.DetailWindow.URI)
+            Form.txtSearch.Text = ""
+            Assert.All(Colleagues, Sub(C) Assert.True(C.IsDisposed))
         Finally
             Leave(Form)
         End Try

@@ -15,6 +15,10 @@ Public Class ctlDepartmentView
 
     Public Sub Clear()
         Me.SuspendLayout()
+        ' The removed items are disposed, so their handles are released.
+        For Each item As Control In Panel1.Controls.Cast(Of Control).ToArray()
+            item.Dispose()
+        Next
         Panel1.Controls.Clear()
         Me.ResumeLayout()
     End Sub

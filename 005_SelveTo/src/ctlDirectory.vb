@@ -117,10 +117,12 @@ Public Class ctlDirectory
             End Try
 
             Try
-                For Each li In PanelItems.Controls
+                ' The items are listed, and their view redrawn, on the UI thread, so a search that
+                ' refills the panel meanwhile does not break this loop.
+                For Each li In CType(Me.Invoke(New Func(Of ctlDirectoryItem())(Function() PanelItems.Controls.Cast(Of ctlDirectoryItem).ToArray())), ctlDirectoryItem())
                     Try
                         li.PrepareForUpdate()
-                        li.HourOffset = Now.Hour
+                        Me.Invoke(New MethodInvoker(Sub() li.HourOffset = Now.Hour))
 
                         If _useImpersonation Then
                             Service.ImpersonatedUserId = Nothing
@@ -445,7 +447,7 @@ Public Class ctlDirectory
 
                     If pos Then
                         EvaluationResult = True
-                        CurPosition += pos
+                        CurPosition = pos + 1
                     End If
                     If Department <> "" Then
                         Select Case SearchDepartment
@@ -541,7 +543,7 @@ Public Class ctlDirectory
             If cnt >= DirSize Then Exit For
         Next li
 
-        If Not _Directory Is Nothing OrElse _Directory.Count = 0 Then
+        If Not (_Directory Is Nothing OrElse _Directory.Count = 0) Then
             lblHelpMessage.Visible = False
             CtlDirectoryHeader1.Visible = True
         End If
@@ -801,8 +803,10 @@ Public Class ctlDirectory
 
             Catch ex As Exception
                 Dim Counter As Integer = 10
+                lblHelpMessage.Text = ex.Message
+                lblHelpMessage.Visible = True
             End Try
-            ' Runs even after an error, because the Catch above swallows it.
+            ' Runs even after an error, because the Catch above shows it in the help message.
             ResumeLayoutProperly()
         Else
             SearchClear()

@@ -169,6 +169,11 @@ Public Class ctlDirectoryCalendarItem
         Try
             Dim dt As DateTime
 
+            ' The old bars are released, with their tooltips, before the view is drawn again.
+            ToolTip1.RemoveAll()
+            For Each pb As PictureBox In Me.Controls.OfType(Of PictureBox).ToArray()
+                pb.Dispose()
+            Next
             Me.Controls.Clear()
             For Each DA As DirectoryAppointment In Appointments.Items
                 If DA.State <> 0 Then

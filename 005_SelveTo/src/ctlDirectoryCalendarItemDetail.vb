@@ -25,6 +25,10 @@ Public Class ctlDirectoryCalendarItemDetail
     End Sub
 
     Public Sub ClearCalendarData()
+        ' The removed appointments are disposed, so their handles are released.
+        For Each dcta As Control In Panel1.Controls.Cast(Of Control).ToArray()
+            dcta.Dispose()
+        Next
         Panel1.Controls.Clear()
     End Sub
 
@@ -36,10 +40,11 @@ Public Class ctlDirectoryCalendarItemDetail
 
             dcta.Left = 3
             ' The scale is 48 px per hour from _Offset. With _Offset 8, a 09:30 to 11:00
-            ' appointment gets Top 72 and Height 72. Only the time of day is used, even when it
-            ' started on an earlier day.
-            dcta.Top = ((da.StartAt.Hour - _Offset) * 48) + (da.StartAt.Minute / 60) * 48
-            dcta.Height = (da.EndAt - da.StartAt).TotalMinutes / 60 * 48
+            ' appointment gets Top 72 and Height 72. One that started on an earlier day is drawn
+            ' from this day's midnight.
+            Dim StartAt As DateTime = IIf(da.StartAt < _Date, _Date, da.StartAt)
+            dcta.Top = ((StartAt.Hour - _Offset) * 48) + (StartAt.Minute / 60) * 48
+            dcta.Height = (da.EndAt - StartAt).TotalMinutes / 60 * 48
             dcta.Width = Me.Width - 6
             dcta.Text = da.Subject
             dcta.State = da.State

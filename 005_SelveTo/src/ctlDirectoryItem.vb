@@ -235,7 +235,7 @@ Public Class ctlDirectoryItem
     ''' pbPicture is handled only here, so a click on the photo raises ItemClick for any mouse
     ''' button.
     ''' </summary>
-    Private Sub pbPicture_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pbStatus.Click, pbPicture.Click, pbLyncStatus.Click, PanelInfo.Click, CtlDirectoryCalendarItem1.Click
+    Private Sub pbPicture_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pbPicture.Click
         RaiseEvent ItemClick(Me)
     End Sub
 
@@ -256,7 +256,7 @@ Public Class ctlDirectoryItem
         End Get
     End Property
 
-    Private Sub ItemClick_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CtlDirectoryCalendarItem1.Click, PanelInfo.Click, TableLayoutPanel1.Click, PanelMain.Click, pbLyncStatus.Click, pbStatus.Click, pbStatus.Click, lblMobile.Click, lblFullName.Click, lblTitleDepartment.Click, lblTitleDepartment.Click
+    Private Sub ItemClick_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CtlDirectoryCalendarItem1.Click, PanelInfo.Click, TableLayoutPanel1.Click, PanelMain.Click, pbLyncStatus.Click, pbStatus.Click, lblMobile.Click, lblFullName.Click, lblTitleDepartment.Click
 
         'Only for left button single click should the Availability dialog open for all other buttons by right click a contextmenu is opened.
         Dim fMouseEvent As MouseEventArgs = CType(e, MouseEventArgs)
@@ -267,7 +267,7 @@ Public Class ctlDirectoryItem
 
     End Sub
 
-    Private Sub ItemDoubleClick_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CtlDirectoryCalendarItem1.DoubleClick, PanelMain.DoubleClick, pbStatus.DoubleClick, pbStatus.DoubleClick, lblFullName.DoubleClick, lblTitleDepartment.DoubleClick, lblTitleDepartment.DoubleClick, lblMobile.DoubleClick, PanelInfo.DoubleClick, TableLayoutPanel1.DoubleClick, pbLyncStatus.DoubleClick
+    Private Sub ItemDoubleClick_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CtlDirectoryCalendarItem1.DoubleClick, PanelMain.DoubleClick, pbStatus.DoubleClick, lblFullName.DoubleClick, lblTitleDepartment.DoubleClick, lblMobile.DoubleClick, PanelInfo.DoubleClick, TableLayoutPanel1.DoubleClick, pbLyncStatus.DoubleClick
         'Only for left button double click should a call/chat be initiated for all other buttons by right click a context menu is opened.
         Dim mouseEvent As MouseEventArgs = CType(e, MouseEventArgs)
         ' Only a left double-click raises ItemDoubleClick. Other buttons raise nothing here.

@@ -46,8 +46,7 @@ Public Class ctlDirectoryItemDetail
         If _Item.photo IsNot Nothing Then
             Try
                 ' newImage is the same bitmap as _Item.photo, so this draw changes the item's own
-                ' photo. If anything throws, PbPicture keeps showing the previous colleague's
-                ' picture.
+                ' photo. If anything throws, PbPicture shows the photo as it is.
                 Dim newImage As Bitmap = _Item.photo
                 Dim gr As Graphics = Graphics.FromImage(newImage)
                 gr.InterpolationMode = System.Drawing.Drawing2D.InterpolationMode.HighQualityBicubic
@@ -55,7 +54,7 @@ Public Class ctlDirectoryItemDetail
                 gr.Dispose()
                 PbPicture.Image = newImage
             Catch ex As Exception
-
+                PbPicture.Image = _Item.photo
             End Try
 
         Else
