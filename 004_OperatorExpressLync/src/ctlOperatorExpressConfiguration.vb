@@ -13,8 +13,8 @@ Public Class ctlOperatorExpressConfiguration
     End Sub
 
     Public Sub Save()
-        ' A failure skips the remaining writes without notice.
-        Try
+        ' A failure skips only its own write, so the later settings are still saved.
+        On Error Resume Next
 
             ' The designer declares this control but never creates it, so it stays Nothing unless
             ' it is set elsewhere.
@@ -31,15 +31,12 @@ Public Class ctlOperatorExpressConfiguration
             Reg.DirectoryUseAutoCompleation = chkUseAutoCompleation.Checked
             Reg.SupportVoicemail = chkSupportVoicemail.Checked
             Reg.PrefereMobile = chkPrefereMobile.Checked
-
-        Catch ex As Exception
-
-        End Try
     End Sub
 
     Private Sub ctlOperatorExpressConfiguration_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
-        ' If a read throws, the later controls keep their designer defaults.
-        Try
+        ' A read that throws leaves only its own control at the designer default; the later
+        ' controls still load, so Save does not write their defaults over the stored settings.
+        On Error Resume Next
             chkPopOnNewCall.Checked = Reg.PopUpOnNewCall
             chkClearSearchTextOnNewCall.Checked = Reg.ClearSearchTextOnNewCall
 
@@ -49,8 +46,5 @@ Public Class ctlOperatorExpressConfiguration
             chkUseAutoCompleation.Checked = Reg.DirectoryUseAutoCompleation
             chkSupportVoicemail.Checked = Reg.SupportVoicemail
             chkPrefereMobile.Checked = Reg.PrefereMobile
-        Catch ex As Exception
-
-        End Try
     End Sub
 End Class
