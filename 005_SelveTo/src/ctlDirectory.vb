@@ -117,8 +117,9 @@ Public Class ctlDirectory
             End Try
 
             Try
-                ' The items are listed, and their view redrawn, on the UI thread, so a search that
-                ' refills the panel meanwhile does not break this loop.
+                ' The items are listed, their appointments added and their view redrawn on the UI
+                ' thread, so a search that refills the panel meanwhile does not break this loop,
+                ' and a redraw never meets a list of appointments that changes under it.
                 For Each li In CType(Me.Invoke(New Func(Of ctlDirectoryItem())(Function() PanelItems.Controls.Cast(Of ctlDirectoryItem).ToArray())), ctlDirectoryItem())
                     Try
                         li.PrepareForUpdate()
@@ -157,11 +158,11 @@ Public Class ctlDirectory
                             End Try
                             CalAppointment.Privacy = appointmentItem.Sensitivity
                             CalAppointment.AllDayEvent = appointmentItem.IsAllDayEvent
-                            li.AddAppointment(CalAppointment)
+                            Me.Invoke(New MethodInvoker(Sub() li.AddAppointment(CalAppointment)))
                         Next
-                        li.FinalizingUpdate(True)
+                        Me.Invoke(New MethodInvoker(Sub() li.FinalizingUpdate(True)))
                     Catch ex As Exception
-                        li.FinalizingUpdate(False)
+                        Me.Invoke(New MethodInvoker(Sub() li.FinalizingUpdate(False)))
                     End Try
                 Next
 
