@@ -13,5 +13,5 @@ mkdir -p "$LYNC_STANDIN_DIR"
 # The code builds paths with backslashes, and looks for *.lic, Languages\ and Phonetics\ in its
 # working folder: the program's own output folder.
 export MONO_IOMAP=all
-cd "$here/004_OperatorExpressLync/src/bin/Debug/net48"
+cd "$here/src/OperatorExpressLync/bin/Debug/net48"
 exec mono OperatorExpressLync.exe "$@"

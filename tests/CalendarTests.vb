@@ -6,7 +6,7 @@ Imports Xunit
 Imports Operator_Express___Lync
 
 ''' <summary>
-''' 005 SelveTo's calendar lookup, started by sign-in, against the Exchange stand-in.
+''' SelveTo's calendar lookup, started by sign-in, against the Exchange stand-in.
 ''' </summary>
 Public Class CalendarTests
 

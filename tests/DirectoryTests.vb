@@ -2,7 +2,7 @@ Imports System.IO
 Imports Xunit
 
 ''' <summary>
-''' 005 SelveTo: searching the directory as the main form loads it, and the appointment list.
+''' SelveTo: searching the directory as the main form loads it, and the appointment list.
 ''' </summary>
 Public Class DirectoryTests
 

@@ -4,7 +4,7 @@ Imports System.Threading
 Imports Xunit
 
 ''' <summary>
-''' 003 Language: translation of a form from Languages\CULTURE.lng in the working folder.
+''' Language: translation of a form from Languages\CULTURE.lng in the working folder.
 ''' </summary>
 Public Class LanguageTests
 

@@ -3,7 +3,7 @@ Imports Operator_Express___Lync
 Imports Modalities = LyncIntegration.Lync201X.Modalities
 
 ''' <summary>
-''' 001 LyncIntegration over the Lync client stand-in, as the main form joins it.
+''' LyncIntegration over the Lync client stand-in, as the main form joins it.
 ''' </summary>
 Public Class LyncTests
 

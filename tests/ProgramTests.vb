@@ -4,7 +4,7 @@ Imports Operator_Express___Lync
 Imports Modalities = LyncIntegration.Lync201X.Modalities
 
 ''' <summary>
-''' 004 OperatorExpressLync: start, licence, e-mail and the main form's button rules.
+''' OperatorExpressLync: start, licence, e-mail and the main form's button rules.
 ''' </summary>
 Public Class ProgramTests
 

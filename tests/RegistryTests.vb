@@ -1,7 +1,7 @@
 Imports Xunit
 
 ''' <summary>
-''' 002 WELVERIORegistry: the settings under the key the installer creates.
+''' WELVERIORegistry: the settings under the key the installer creates.
 ''' </summary>
 Public Class RegistryTests
 
