@@ -15,9 +15,9 @@ Public Class CallItem
     Private _Conversation As Conversation
     Private _Source As String = ""
     ''' <summary>
-    ''' -1 means no state has been set yet, and it matches none of the cases in SetState.
+    ''' Invalid means no state has been set yet, and it matches none of the cases in SetState.
     ''' </summary>
-    Private _State As ModalityState = CType(-1, ModalityState)
+    Private _State As ModalityState = ModalityState.Invalid
     Private _Selected As Boolean = False
     Private _isVoiceCall As Boolean = False
 
@@ -59,21 +59,21 @@ Public Class CallItem
         _State = state
         _Conversation = Conversation
         Select Case state
-            Case CType(5, ModalityState)
+            Case ModalityState.Connected
                 pbCallState.Image = My.Resources.Stat_Busy_32x32
-            Case CType(7, ModalityState)
+            Case ModalityState.OnHold
                 pbCallState.Image = My.Resources.ParkNew_32x32
-            Case CType(2, ModalityState)
+            Case ModalityState.Notified
                 Me.pbCallState.Image = My.Resources.Ring
-            Case CType(3, ModalityState), CType(4, ModalityState), CType(6, ModalityState)
+            Case ModalityState.Joining, ModalityState.ConnectingToCaller, ModalityState.Suspended
                 Me.pbCallState.Image = My.Resources.Stat_Busy_32x32
             Case Else
                 Me.pbCallState.Image = My.Resources.Stat_Busy_32x32
         End Select
 
-        ' The call is ended as soon as state 9 arrives. Unlike HangUp, an exception from End
+        ' The call is ended as soon as Transferring arrives. Unlike HangUp, an exception from End
         ' reaches the caller here.
-        If state = CType(9, ModalityState) Then
+        If state = ModalityState.Transferring Then
             Conversation.End()
         End If
 

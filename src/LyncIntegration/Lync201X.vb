@@ -265,9 +265,7 @@ Public Class Lync201X
                     pbLyncStatus.Visible = True
                     RaiseEvent ButtonSignOut(True, True)
                     RaiseEvent ButtonSignIn(False, False)
-                    ' Capabilities takes a Boolean, so 1 becomes True and 0 becomes False.
-                    ' ButtonAgent's 0 below likewise becomes False.
-                    RaiseEvent Capabilities(1)
+                    RaiseEvent Capabilities(True)
                     lblStatus.Text = NoActiveCalls
                     UpdateMyLyncStatus()
                     TimerMyStatus.Enabled = True
@@ -281,15 +279,15 @@ Public Class Lync201X
                     TimerMyStatus.Enabled = False
                     RaiseEvent ButtonSignIn(True, True)
                     RaiseEvent ButtonSignOut(False, False)
-                    RaiseEvent Capabilities(0)
-                    RaiseEvent ButtonAgent(0, mylyncState)
+                    RaiseEvent Capabilities(False)
+                    RaiseEvent ButtonAgent(False, mylyncState)
                     lblStatus.Text = NotSignedIn
                 Case ClientState.SigningIn,
                      ClientState.SigningOut,
                      ClientState.Initializing
                     RaiseEvent ButtonSignIn(False, False)
                     RaiseEvent ButtonSignOut(False, False)
-                    RaiseEvent Capabilities(0)
+                    RaiseEvent Capabilities(False)
                 Case ClientState.ShuttingDown
                     TimerMyStatus.Enabled = False
             End Select
@@ -341,10 +339,10 @@ Public Class Lync201X
     End Property
 
     ''' <summary>
-    ''' -1 reads back through CurrentModality as Modalities.Invalid until the first state change
+    ''' Reads back through CurrentModality as Modalities.Invalid until the first state change
     ''' arrives.
     ''' </summary>
-    Private _Modalitystate As ModalityState = -1
+    Private _Modalitystate As ModalityState = ModalityState.Invalid
     Public Event ModalityStateChangedEvent(ByVal ModalityState As Modalities)
 
     ''' <summary>
@@ -447,8 +445,6 @@ Public Class Lync201X
                     LogMessage("AddCall - Source: " & mycallitem.Source & " CallID: " & mycallitem.CallID, 10)
                 End If
             Next
-
-            Dim myState As Object = Conversation.Properties.Item(ConversationProperty.State)
 
             AddHandler AudioVideoModality.ModalityStateChanged, AddressOf ModalityStateChanged
             ' The item stays hidden, and so is not counted by getCallCount, until its first
@@ -605,7 +601,6 @@ Public Class Lync201X
     ''' </summary>
     Public Sub GetContactStatus(ByVal C As Object, ByRef availability As Integer, ByRef activity As String)
         Try
-            Dim _Contact As Contact = C
             activity = C.GetContactInformation(ContactInformationType.Activity)
             availability = C.GetContactInformation(ContactInformationType.Availability)
         Catch ex As Exception
@@ -647,12 +642,11 @@ Public Class Lync201X
                             ' Continue For.
                             If Not _IntDir.Contains(Contact.Uri) Then
                                 LogMessage("LyncBeginSearch - Loop Contact - Start", 99)
-                                Dim _Contact As Contact = Nothing
                                 Dim _Entry As New SelveTo.ctlDirectory.DirectoryItem
 
                                 Dim _Capability As Int32 = Contact.GetContactInformation(ContactInformationType.Capabilities)
 
-                                _Entry.LyncModality = CType(_Capability, ContactCapabilities)
+                                _Entry.LyncModality = _Capability
                                 LogMessage("LyncBeginSearch - Capablitiy: " & _Entry.LyncModality, 10)
 
                                 ' Capabilities is a flags value compared here as a plain number
@@ -661,8 +655,6 @@ Public Class Lync201X
                                 If _Capability < Reg.MinimumCapability Then
                                     LogMessage("LyncBeginSearch - Contact is not legilabel as contact : " & Contact.GetContactInformation(ContactInformationType.DisplayName), 10)
                                 Else
-                                    Dim _ContactApplications As Object = Contact.GetContactInformation(ContactInformationType.ContactApplications)
-
                                     LogMessage("LyncBeginSearch - Contact URI: " & Contact.Uri, 10)
                                     _Entry.URI = Contact.Uri
                                     LogMessage("LyncBeginSearch - Contact Display Name: " & Contact.GetContactInformation(ContactInformationType.DisplayName).ToString, 10)
@@ -1273,7 +1265,7 @@ End Sub
                     pbLyncStatus.Image = My.Resources.LyncOffLine_15x50
             End Select
             ' The agent button is visible only when the user's own availability is None.
-            RaiseEvent ButtonAgent(IIf(mylyncState = ContactAvailability.None, True, False), mylyncState)
+            RaiseEvent ButtonAgent(mylyncState = ContactAvailability.None, mylyncState)
 
         Catch ex As Exception
         End Try
@@ -1283,7 +1275,7 @@ End Sub
     ''' While signed in, this polls the user's own status every 500 ms, in addition to the refresh
     ''' after each publish. It is skipped once shutdown has begun.
     ''' </summary>
-    Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TimerMyStatus.Tick
+    Private Sub TimerMyStatus_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TimerMyStatus.Tick
         If Lync.State = ClientState.ShuttingDown Then Exit Sub
         UpdateMyLyncStatus()
     End Sub

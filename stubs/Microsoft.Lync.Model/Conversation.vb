@@ -24,7 +24,6 @@ Namespace Microsoft.Lync.Model.Conversation
 
     Public Enum ConversationProperty
         Id
-        State
     End Enum
 
     Public Enum ConversationState
@@ -159,7 +158,7 @@ Namespace Microsoft.Lync.Model.Conversation
 
         Public ReadOnly Property Properties As IDictionary(Of ConversationProperty, Object)
             Get
-                Return New Dictionary(Of ConversationProperty, Object) From {{ConversationProperty.Id, Id}, {ConversationProperty.State, _State}}
+                Return New Dictionary(Of ConversationProperty, Object) From {{ConversationProperty.Id, Id}}
             End Get
         End Property
 

@@ -41,17 +41,11 @@ Namespace Microsoft.Lync.Model
         Availability
         Activity
         ContactEndpoints
-        ContactApplications
         Photo
     End Enum
 
     Public Enum PublishableContactInformationType
         Availability
-    End Enum
-
-    <Flags>
-    Public Enum ContactCapabilities
-        None = 0
     End Enum
 
     Public Enum ContactEndpointType
