@@ -37,7 +37,7 @@ Public Class ProgramTests
         Dim Handler As String = Path.Combine(Folder, "mail.sh")
         File.WriteAllText(Handler, "#!/bin/sh" & vbLf & "echo ""$*"" > """ & Folder & "/mail.txt""" & vbLf)
         Diagnostics.Process.Start("chmod", "+x " & Handler).WaitForExit()
-        Using Key As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.ClassesRoot.CreateSubKey("mailto\\shell\\open\\Command")
+        Using Key As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.ClassesRoot.CreateSubKey("mailto\shell\open\Command")
             Key.SetValue("", Handler & " %1")
         End Using
         Dim Form As New frmTVOELYNC

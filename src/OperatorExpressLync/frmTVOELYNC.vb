@@ -71,19 +71,19 @@ Public Class frmTVOELYNC
             For Each mItem As ctlDepartmentViewItem In CtlDepartmentView1.items
                 Dim mC As Object = LyncInterface1.GetContact(mItem.URI)
                 If mC IsNot Nothing Then
-                    Dim mAvailability As String = ""
-                    Dim mActivity As Integer = 0
-                    LyncInterface1.GetContactStatus(mC.lynccontact, mActivity, mAvailability)
-                    mItem.UpdateStateLync(mActivity, mAvailability)
+                    Dim mActivity As String = ""
+                    Dim mAvailability As Integer = 0
+                    LyncInterface1.GetContactStatus(mC.lynccontact, mAvailability, mActivity)
+                    mItem.UpdateStateLync(mAvailability, mActivity)
                 End If
             Next
             If CtlDirectory1.SelectedItem IsNot Nothing Then
                 Dim mC As Object = LyncInterface1.GetContact(CtlDirectory1.SelectedItem.URI)
                 If mC IsNot Nothing Then
-                    Dim mAvailability As String = ""
-                    Dim mActivity As Integer = 0
-                    LyncInterface1.GetContactStatus(mC.lynccontact, mActivity, mAvailability)
-                    CtlDirectory1.DetailWindow.UpdateStateLync(mActivity, mAvailability)
+                    Dim mActivity As String = ""
+                    Dim mAvailability As Integer = 0
+                    LyncInterface1.GetContactStatus(mC.lynccontact, mAvailability, mActivity)
+                    CtlDirectory1.DetailWindow.UpdateStateLync(mAvailability, mActivity)
                 End If
             End If
         End If
@@ -121,9 +121,8 @@ Public Class frmTVOELYNC
             ' a key that fails before its Handled lines is not consumed.
             LogMessage("KeyDown - KeyCode: " & e.KeyCode, 10)
             'Focus DepartmentView on F10
-            If e.KeyCode = 121 AndAlso CtlDirectory1.Items.Count > 0 Then
-                ' Key code 121 is F10. Focus moves to the department view only when the directory
-                ' has items.
+            If e.KeyCode = Keys.F10 AndAlso CtlDirectory1.Items.Count > 0 Then
+                ' Focus moves to the department view only when the directory has items.
                 CtlDepartmentView1.Focus()
                 e.SuppressKeyPress = True
                 e.Handled = True
@@ -143,8 +142,7 @@ Public Class frmTVOELYNC
             If e.KeyCode = Keys.F5 Then
                 If CtlDirectory1.Items.Count = 1 AndAlso CtlDirectory1.SelectedItem IsNot Nothing AndAlso Not CtlDirectory1.SelectedItem.EMail = "" Then
                     LogMessage("KeyDown - Mailto : " & CtlDirectory1.SelectedItem.EMail, 10)
-                    Dim mANI As String = ""
-                    MailTo(CtlDirectory1.SelectedItem.EMail, , , mANI)
+                    MailTo(CtlDirectory1.SelectedItem.EMail)
                 End If
                 e.SuppressKeyPress = True
                 e.Handled = True
@@ -160,9 +158,9 @@ Public Class frmTVOELYNC
             End If
 
             'Answer +
-            If e.KeyCode = 107 Then
-                ' Key code 107 is the numeric keypad plus. It answers only while the answer button
-                ' is enabled, so the key follows the same rules as the toolbar.
+            If e.KeyCode = Keys.Add Then
+                ' It answers only while the answer button is enabled, so the key follows the same
+                ' rules as the toolbar.
                 If tsbAnswer.Enabled Then
                     LogMessage("KeyDown - Call Answer", 10)
                     AnswerCall()
@@ -224,8 +222,7 @@ Public Class frmTVOELYNC
             End If
 
             'Call on hold 
-            If e.KeyCode = 111 Then
-                ' Key code 111 is the numeric keypad slash.
+            If e.KeyCode = Keys.Divide Then
                 LogMessage("KeyDown - HoldCall", 10)
                 If tsbHold.Enabled Then HoldCall()
                 e.SuppressKeyPress = True
@@ -234,9 +231,8 @@ Public Class frmTVOELYNC
             End If
 
             'Transfer call
-            If e.KeyCode = 106 Then
-                ' Key code 106 is the numeric keypad asterisk. Shift sends the call to voicemail
-                ' instead.
+            If e.KeyCode = Keys.Multiply Then
+                ' Shift sends the call to voicemail instead.
                 If tsbTransfer.Enabled Then
                     If e.Shift = False Then
                         LogMessage("KeyDown - Transfer", 10)
@@ -251,8 +247,7 @@ Public Class frmTVOELYNC
             End If
 
             'Hang up call
-            If e.KeyCode = 109 Then
-                ' Key code 109 is the numeric keypad minus.
+            If e.KeyCode = Keys.Subtract Then
                 LogMessage("KeyDown - HangUp", 10)
                 If tsbHangUp.Enabled Then HangUpCall()
                 e.SuppressKeyPress = True
@@ -356,7 +351,7 @@ Public Class frmTVOELYNC
         txtSearch.Focus()
     End Sub
 
-    Private Sub Lync20101_ButtonSignIn(Visible As Boolean, Enabled As Boolean) Handles LyncInterface1.ButtonSignIn
+    Private Sub LyncInterface1_ButtonSignIn(Visible As Boolean, Enabled As Boolean) Handles LyncInterface1.ButtonSignIn
         'Sign In
         tsbSignIn.Visible = Visible
         tsbSignIn.Enabled = Enabled
@@ -365,7 +360,7 @@ Public Class frmTVOELYNC
         IsSignedIn = True
     End Sub
 
-    Private Sub Lync20101_ButtonSignOut(Visible As Boolean, Enabled As Boolean) Handles LyncInterface1.ButtonSignOut
+    Private Sub LyncInterface1_ButtonSignOut(Visible As Boolean, Enabled As Boolean) Handles LyncInterface1.ButtonSignOut
         'Sign Out
         IsSignedIn = False
         tsbSignOut.Visible = Visible
@@ -480,40 +475,39 @@ Public Class frmTVOELYNC
     End Sub
 
     ''' <summary>
-    ''' Maps the Lync modality number to the button set. UpdateButtons takes Answer, Hold, HangUp,
-    ''' Transfer, TransferVoicemail in that order. States 3, 4, 6, 8 and 9 only log and leave the
-    ''' buttons as they were.
+    ''' Maps the Lync modality to the button set. UpdateButtons takes Answer, Hold, HangUp,
+    ''' Transfer, TransferVoicemail in that order. Joining, ConnectiontoCaller, Suspended, Forwarding
+    ''' and Transfering only log and leave the buttons as they were.
     ''' </summary>
     Public Sub UpdateButtonsFromModality(ByVal ModalityState As Lync201X.Modalities)
 
         Select Case ModalityState
-            Case -1
-                ' Invalid
+            Case Lync201X.Modalities.Invalid
                 LogMessage("Modaility: Invalid", 10)
                 UpdateButtons(False, False, False, False, False)
-            Case 0
+            Case Lync201X.Modalities.Disconnected
                 LogMessage("Modaility: Disconnected", 10)
                 UpdateButtons(False, False, False, False, False)
-            Case 1
+            Case Lync201X.Modalities.Connecting
                 LogMessage("Modaility: Connecting", 10)
                 UpdateButtons(False, False, True, False, False)
-            Case 2
+            Case Lync201X.Modalities.Notified
                 LogMessage("Modaility: Notified", 10)
                 UpdateButtons(True, False, False, False, False)
-            Case 3
+            Case Lync201X.Modalities.Joining
                 LogMessage("Modaility: Joining", 10)
-            Case 4
+            Case Lync201X.Modalities.ConnectiontoCaller
                 LogMessage("Modaility: ConnectiontoCaller", 10)
-            Case 5
+            Case Lync201X.Modalities.Connected
                 LogMessage("Modaility: Connected", 10)
                 LogMessage("Count Calls: " & LyncInterface1.Calls.Count, 10)
 
                 ' With several calls connected, the buttons change only if some other call is on
-                ' hold (state 7). Then hold, hang-up and transfer are enabled. If none is on hold,
+                ' hold. Then hold, hang-up and transfer are enabled. If none is on hold,
                 ' the buttons stay as they were.
                 If LyncInterface1.Calls.Count > 1 Then
                     For Each mC As LyncIntegration.CallItem In LyncInterface1.Calls
-                        If mC.State = 7 Then
+                        If mC.State = Lync201X.Modalities.OnHold Then
                             UpdateButtons(False, True, True, True, False)
                             Exit For
                         End If
@@ -524,16 +518,16 @@ Public Class frmTVOELYNC
                     UpdateButtons(False, True, True, False, True)
                 End If
 
-            Case 6
+            Case Lync201X.Modalities.Suspended
                 LogMessage("Modaility: Suspended", 10)
-            Case 7
+            Case Lync201X.Modalities.OnHold
                 LogMessage("Modaility: OnHold", 10)
                 LogMessage("Count Calls: " & LyncInterface1.Calls.Count, 10)
                 ' With several calls and this one on hold, answer and transfer are enabled only
-                ' when another call is connected (state 5).
+                ' when another call is connected.
                 If LyncInterface1.Calls.Count > 1 Then
                     For Each mC As LyncIntegration.CallItem In LyncInterface1.Calls
-                        If mC.State = 5 Then
+                        If mC.State = Lync201X.Modalities.Connected Then
                             UpdateButtons(True, False, False, True, False)
                             Exit For
                         End If
@@ -542,9 +536,9 @@ Public Class frmTVOELYNC
                     UpdateButtons(True, False, False, False, True)
                 End If
 
-            Case 8
+            Case Lync201X.Modalities.Forwarding
                 LogMessage("Modaility: Forwarding", 10)
-            Case 9
+            Case Lync201X.Modalities.Transfering
                 LogMessage("Modaility: Transfering", 10)
         End Select
 
@@ -585,25 +579,24 @@ Public Class frmTVOELYNC
             lblHelpSearch.Visible = False
         End If
 
-        ' No match, so the typed text may be a number to dial. The button needs
-        ' LyncInterface1.State = 3 and at least three numeric characters. For example, "123"
-        ' enables it and "12" does not. The integer 1 And-ed with the Booleans acts as True, and
-        ' every operand is evaluated.
+        ' No match, so the typed text may be a number to dial. The button needs a signed-in client
+        ' and at least three numeric characters. For example, "123" enables it and "12" does not.
+        ' Every operand is evaluated.
         If Count < 1 Then
             'Check if what is in textbox, is a number.
-            tsbMakeCall.Enabled = 1 And LyncInterface1.State = 3 And txtSearch.Text.Length > 2 And IsNumeric(txtSearch.Text)
+            tsbMakeCall.Enabled = LyncInterface1.State = Microsoft.Lync.Model.ClientState.SignedIn And txtSearch.Text.Length > 2 And IsNumeric(txtSearch.Text)
             lblHelpMakeCall.Visible = tsbMakeCall.Enabled
-            tsbMakeCallVoiceMail.Enabled = 0
+            tsbMakeCallVoiceMail.Enabled = False
             tsbTransfer.Enabled = LyncInterface1.CurrentModality = Lync201X.Modalities.Connected Or LyncInterface1.CurrentModality = Lync201X.Modalities.OnHold
             lblHelpTransfer.Visible = tsbTransfer.Enabled
-            tsbTransferToVoicemail.Enabled = 0
+            tsbTransferToVoicemail.Enabled = False
         ElseIf Count > 1 Then
             'If many, disable the call buttons
-            tsbMakeCall.Enabled = 0
-            tsbMakeCallVoiceMail.Enabled = 0
-            lblHelpMakeCall.Visible = 0
-            tsbTransfer.Enabled = 0
-            lblHelpTransfer.Visible = 0
+            tsbMakeCall.Enabled = False
+            tsbMakeCallVoiceMail.Enabled = False
+            lblHelpMakeCall.Visible = False
+            tsbTransfer.Enabled = False
+            lblHelpTransfer.Visible = False
         End If
         If Count = 1 Then
             If LastCount <> 1 Then
@@ -614,9 +607,9 @@ Public Class frmTVOELYNC
                     'If one, show the one
 
                     'update the callbuttons
-                    tsbMakeCall.Enabled = 1 And LyncInterface1.State = 3
+                    tsbMakeCall.Enabled = LyncInterface1.State = Microsoft.Lync.Model.ClientState.SignedIn
                     lblHelpMakeCall.Visible = tsbMakeCall.Enabled
-                    tsbMakeCallVoiceMail.Enabled = 1 And LyncInterface1.State = 3
+                    tsbMakeCallVoiceMail.Enabled = LyncInterface1.State = Microsoft.Lync.Model.ClientState.SignedIn
                     tsbTransfer.Enabled = LyncInterface1.CurrentModality = Lync201X.Modalities.Connected Or LyncInterface1.CurrentModality = Lync201X.Modalities.OnHold
                     lblHelpTransfer.Visible = tsbTransfer.Enabled
                     ' Transfer to voicemail needs an active or held call and exactly one call in
@@ -826,16 +819,14 @@ Public Class frmTVOELYNC
             MailReader = MailReader & body
         End If
 
-        mRegKey = Microsoft.Win32.Registry.ClassesRoot.OpenSubKey("mailto\\shell\\open\\Command", False)
+        mRegKey = Microsoft.Win32.Registry.ClassesRoot.OpenSubKey("mailto\shell\open\Command", False)
 
         If Not mRegKey Is Nothing Then
-            If Not mRegKey Is Nothing Then
-                sTmp = mRegKey.GetValue("")
-                ' %1 in the handler's command line is replaced by the link with all double quotes
-                ' removed.
-                sTmp = sTmp.Replace("%1", "mailto:" & MailReader.Replace("""", ""))
-                Shell(sTmp, AppWinStyle.NormalFocus)
-            End If
+            sTmp = mRegKey.GetValue("")
+            ' %1 in the handler's command line is replaced by the link with all double quotes
+            ' removed.
+            sTmp = sTmp.Replace("%1", "mailto:" & MailReader.Replace("""", ""))
+            Shell(sTmp, AppWinStyle.NormalFocus)
         End If
     End Sub
 
