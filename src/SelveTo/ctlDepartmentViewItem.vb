@@ -92,7 +92,7 @@ Public Class ctlDepartmentViewItem
         Dim mea As MouseEventArgs = DirectCast(e, MouseEventArgs)
         ' Only left clicks select an item. The flag is set here, and nothing in this class clears
         ' it.
-        If mea.Button = Windows.Forms.MouseButtons.Left = True Then
+        If mea.Button = Windows.Forms.MouseButtons.Left Then
             Me.ItemSelected = True
             RaiseEvent ItemClick(Me)
         End If

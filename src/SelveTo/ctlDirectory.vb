@@ -140,9 +140,9 @@ Public Class ctlDirectory
                         ' Monday.
                         Dim cv As CalendarView = New CalendarView(New Date(Now.Year, Now.Month, Now.Day, 0, 0, 0), New Date(Now.Year, Now.Month, Now.Day, 23, 59, 59).AddDays(7))
 
-                        Dim fiRsts As FindItemsResults(Of Appointment) = Service.FindAppointments(calendarFolder, cv)
+                        Dim findResults As FindItemsResults(Of Appointment) = Service.FindAppointments(calendarFolder, cv)
 
-                        For Each appointmentItem As Appointment In fiRsts.Items
+                        For Each appointmentItem As Appointment In findResults.Items
                             Dim CalAppointment As New ctlDirectoryCalendarItem.DirectoryAppointment
                             CalAppointment.UniqueID = appointmentItem.Id.UniqueId
                             CalAppointment.StartAt = appointmentItem.Start
@@ -361,7 +361,7 @@ Public Class ctlDirectory
         End Function
 
     End Class
-    Private _FileName As String = ".\\Phonetics\Default.pho"
+    Private _FileName As String = ".\Phonetics\Default.pho"
 
 
     Private _Phonetics As New Phonetics
@@ -418,14 +418,12 @@ Public Class ctlDirectory
         Public Function Evaluate(ByVal Values As String, Optional ByVal Force As Boolean = False, Optional ByVal SearchName As Integer = 1, Optional ByVal SearchDepartment As Integer = 2, Optional ByVal searchTitle As Integer = 2, Optional ByVal Phonetic As Phonetics = Nothing) As Boolean
             _Found = True
             If Values = "" Then Return _Found
-            Dim ft = Values.Split(",")
 
             If Not _Found And Not Force Then Return _Found
             Dim Searchvalues() As String = Values.Split(",")
             Dim Searchvalue As String = ""
             Dim pos As Integer = 0
             Dim CurPosition = 1
-            Dim size As Integer = 1
             Dim EvaluationResult As Boolean = False
 
             For Each Searchvalue In Searchvalues
@@ -443,8 +441,6 @@ Public Class ctlDirectory
                         ' with the raw term.
                         pos = InStr(CurPosition, PhoneticName, Phonetic.GetPhoneticValue(Searchvalue), CompareMethod.Text)
                     End If
-
-                    size = Searchvalue.Length
 
                     If pos Then
                         EvaluationResult = True
@@ -752,8 +748,6 @@ Public Class ctlDirectory
 
                 PanelItems.Controls.Clear()
 
-                Dim PhoneticSearch As String = _Phonetics.GetPhoneticValue(Pattern)
-
                 Dim FoundItemList As New List(Of ctlDirectoryItem)
                 Dim Counter As Integer = 0
 
@@ -803,7 +797,6 @@ Public Class ctlDirectory
                 End If
 
             Catch ex As Exception
-                Dim Counter As Integer = 10
                 lblHelpMessage.Text = ex.Message
                 lblHelpMessage.Visible = True
             End Try

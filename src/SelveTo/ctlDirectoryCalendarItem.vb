@@ -54,19 +54,19 @@ Public Class ctlDirectoryCalendarItem
 
 
         Public Sub Add(DA As DirectoryAppointment)
-            ' newItem becomes True when an item with the same UniqueID already exists. That item
+            ' found becomes True when an item with the same UniqueID already exists. That item
             ' is updated in place and keeps its Category, Dirty and pb.
-            Dim ptr As DirectoryAppointment = Nothing, newItem As Boolean = False
+            Dim ptr As DirectoryAppointment = Nothing, found As Boolean = False
 
             For Each x As DirectoryAppointment In _Items
                 ptr = x
                 If x.UniqueID = DA.UniqueID Then
-                    newItem = True
+                    found = True
                     Exit For
                 End If
             Next
 
-            If Not newItem Then
+            If Not found Then
                 ' A new item keeps its own Updated value, which defaults to True, so it survives
                 ' the next FinalizingUpdate.
                 Me._Items.Add(DA)
@@ -177,8 +177,6 @@ Public Class ctlDirectoryCalendarItem
             Me.Controls.Clear()
             For Each DA As DirectoryAppointment In Appointments.Items
                 If DA.State <> 0 Then
-
-                    DA.pb = Nothing
 
                     DA.pb = New PictureBox
                     DA.pb.Height = 24

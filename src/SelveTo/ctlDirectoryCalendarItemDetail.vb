@@ -59,7 +59,7 @@ Public Class ctlDirectoryCalendarItemDetail
 
     Private Sub ctlDirectoryCalendarItemDetail_Resize(sender As System.Object, e As System.EventArgs) Handles Me.Resize
 
-        Dim dcta As New ctlDirectoryCalendarItemAppointment
+        Dim dcta As ctlDirectoryCalendarItemAppointment
 
         ' Every child of Panel1 must be a ctlDirectoryCalendarItemAppointment, or this cast fails.
         For Each dcta In Panel1.Controls

@@ -89,7 +89,7 @@ Public Class ctlDirectoryItemDetail
             CtlDirectoyCalendarItemDetail5.SetCalendarData(Appointment)
         Next
         ' Passes True only when at least one appointment was added above.
-        CtlDirectoryItem1.FinalizingUpdate(IIf(CtlDirectoryItem1.Appointments.Items.Count > 0, True, False))
+        CtlDirectoryItem1.FinalizingUpdate(CtlDirectoryItem1.Appointments.Items.Count > 0)
         Me.ResumeLayout(True)
         Me.Refresh()
     End Sub

@@ -1,5 +1,3 @@
-Imports Microsoft.Exchange.WebServices.Autodiscover
-
 ''' <summary>
 ''' Danish status texts shown for each person; these are mutable fields, not constants.
 ''' </summary>

@@ -142,13 +142,3 @@ Namespace Microsoft.Exchange.WebServices.Data
     End Class
 
 End Namespace
-
-Namespace Microsoft.Exchange.WebServices.Autodiscover
-
-    ''' <summary>
-    ''' Nothing here looks a server up; the type only lets the namespace's Imports resolve.
-    ''' </summary>
-    Public NotInheritable Class AutodiscoverService
-    End Class
-
-End Namespace
