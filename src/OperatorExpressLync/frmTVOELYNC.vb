@@ -797,10 +797,10 @@ Public Class frmTVOELYNC
 
         On Error Resume Next
         Dim mRegKey As Microsoft.Win32.RegistryKey
-        Dim sTmp, MailReader As String
+        Dim sTmp, MailLink As String
         Dim bFirstOperator As Boolean = True
 
-        MailReader = EMail
+        MailLink = EMail
 
         body = FormatMessage(body, ANI)
         Subject = FormatMessage(Subject, ANI)
@@ -808,15 +808,15 @@ Public Class frmTVOELYNC
         ' body "Back soon" give "?Subject=Hi&Body=Back soon" after the address.
         If Not Subject = "" Then
             bFirstOperator = False
-            MailReader = MailReader & "?Subject=" & Subject
+            MailLink = MailLink & "?Subject=" & Subject
         End If
         If Not body = "" Then
             If bFirstOperator Then
-                MailReader = MailReader & "?Body="
+                MailLink = MailLink & "?Body="
             Else
-                MailReader = MailReader & "&Body="
+                MailLink = MailLink & "&Body="
             End If
-            MailReader = MailReader & body
+            MailLink = MailLink & body
         End If
 
         mRegKey = Microsoft.Win32.Registry.ClassesRoot.OpenSubKey("mailto\shell\open\Command", False)
@@ -825,7 +825,7 @@ Public Class frmTVOELYNC
             sTmp = mRegKey.GetValue("")
             ' %1 in the handler's command line is replaced by the link with all double quotes
             ' removed.
-            sTmp = sTmp.Replace("%1", "mailto:" & MailReader.Replace("""", ""))
+            sTmp = sTmp.Replace("%1", "mailto:" & MailLink.Replace("""", ""))
             Shell(sTmp, AppWinStyle.NormalFocus)
         End If
     End Sub
